@@ -29,7 +29,7 @@ static int isdir(const char *path)
     return path && stat(path, &st) == 0 && S_ISDIR(st.st_mode);
 }
 
-/* The instrument's folder, or NULL when there is no instrument at that address. */
+/* Whether there is an instrument at that address; its folder is written to dir. */
 static int instrument(int address, char *dir, size_t size)
 {
     const char *bus = getenv("UG01_BUS");

@@ -40,8 +40,7 @@ Public Class Bench
     End Function
 
     Public Shared Sub Click(form As Form, name As String)
-        Dim control = form.Controls.Find(name, True)(0)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Box(form, name), {EventArgs.Empty})
     End Sub
 
     Public Shared Function Box(form As Form, name As String) As Control
