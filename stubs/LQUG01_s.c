@@ -127,7 +127,7 @@ int Gfilesave(int address, unsigned char mode, const char *filename)
     return ok ? 0 : -1;
 }
 
-void Sleep(long long milliseconds)
+void Sleep(unsigned int milliseconds)
 {
     struct timespec t = { milliseconds / 1000, (milliseconds % 1000) * 1000000L };
     nanosleep(&t, NULL);

@@ -112,7 +112,7 @@ Public Class ControlPanelTests
                     Assert.Equal({"Input address is invalid!"}, bench.Messages)
                 Next
             Next
-            For Each bad In {"", "31"}
+            For Each bad In {"", "31", "a"}
                 Type(form, "CSAddressNumber", bad)
                 Bench.Click(form, "screencapture")
                 Assert.True(bench.Said("Invalid GPIB Address!"))
@@ -136,7 +136,8 @@ Public Class ControlPanelTests
     Public Sub RunsAScriptAndKeepsTheReplies()
         Using bench As New Bench(5, 6), form As New Panel()
             bench.Answers(5, "*IDN?", "EXAMPLE,OSC5")
-            Dim script = Path.Combine(bench.Bus, "run.gpib")
+            Dim script = Path.Combine(bench.Bus, "v1.2", "run.gpib")
+            Directory.CreateDirectory(Path.GetDirectoryName(script))
             File.WriteAllLines(script, {"; comment", "", "A5-*RST", "a5-*IDN?", "initall", "A6-INIT"})
             form.Show()
             Type(form, "GPIBscriptfile", script)
@@ -145,7 +146,7 @@ Public Class ControlPanelTests
             Assert.Equal("*RST" & vbLf & "*IDN?" & vbLf, bench.Log(5))
             Assert.Equal("(init)" & vbLf, bench.Log(6))
             Assert.Equal(String.Join(Environment.NewLine, {"a5-*IDN?", New String("-"c, 41), "EXAMPLE,OSC5", "", ""}),
-                         File.ReadAllText(Path.Combine(bench.Bus, "run_result.txt")))
+                         File.ReadAllText(Path.Combine(bench.Bus, "v1.2", "run_result.txt")))
         End Using
     End Sub
 
@@ -158,16 +159,16 @@ Public Class ControlPanelTests
             Bench.Click(form, "loadscript")
             Assert.True(bench.Said("GPIB Script File Does Not Exist!"))
 
-            File.WriteAllText(Path.Combine(bench.Bus, "run.txt"), "A5-*RST")
-            Type(form, "GPIBscriptfile", Path.Combine(bench.Bus, "run.txt"))
+            File.WriteAllText(Path.Combine(bench.Bus, "run"), "A5-*RST")
+            Type(form, "GPIBscriptfile", Path.Combine(bench.Bus, "run"))
             Bench.Click(form, "loadscript")
             Assert.True(bench.Said("This is not a GPIB Script File!"))
 
             bench.Messages.Clear()
-            File.WriteAllLines(script, {"A31-*CLS", "A5-*RST", "hello", "A5-*TRG"})
+            File.WriteAllLines(script, {"A31-*CLS", "AX-*CLS", "A-*CLS", "A5-*RST", "hello", "A5-*TRG"})
             Type(form, "GPIBscriptfile", script)
             Bench.Click(form, "loadscript")
-            Assert.Equal({"GPIB address is wrong!", "GPIB script SYNTAX ERROR!"}, bench.Messages)
+            Assert.Equal({"GPIB address is wrong!", "GPIB address is wrong!", "GPIB address is wrong!", "GPIB script SYNTAX ERROR!"}, bench.Messages)
 
             bench.Messages.Clear()
             File.WriteAllLines(script, {"A7-*IDN?", "A5-*CLS"})
@@ -175,6 +176,12 @@ Public Class ControlPanelTests
             Bench.Click(form, "loadscript")
             Assert.Equal({"No equipment with GPIB is attached. "}, bench.Messages)
             Assert.Equal("*RST" & vbLf, bench.Log(5))
+
+            bench.Messages.Clear()
+            File.WriteAllLines(script, {"A5-*CLS"})
+            Type(form, "GPIBscriptfile", script)
+            Bench.Click(form, "loadscript")
+            Assert.Equal({"GPIB Script run to end successfully!"}, bench.Messages)
         End Using
     End Sub
 

@@ -5,7 +5,7 @@ Module Module1
     ''' </summary>
     Public Declare Function GetAsyncKeyState Lib "user32.dll" (ByVal vKey As Integer) As UShort
     Public Declare Sub Sleep Lib "kernel32" Alias _
-    "Sleep" (ByVal dwMilliseconds As Long)
+    "Sleep" (ByVal dwMilliseconds As Integer)
 
     ''' <summary>
     ''' Each Alias "#n" imports by export ordinal rather than by name, so the numbers must match the

@@ -54,6 +54,9 @@ Public Class UG01
         i = k
 
         FWV()
+        For j = 1 To 14
+            addrLabels(j).Text = vbNullString
+        Next j
         ' Only the first entry is tested for the -2 and -1 status values; t(0) is never read.
         If t(1) = -2 Then
             Application.ExitThread()
@@ -384,10 +387,9 @@ Public Class UG01
             Exit Sub
         End If
 
-        ' The result file takes the script path up to its first dot, so "C:\scripts\run.gpib"
-        ' becomes "C:\scripts\run_result.txt". A dot in a folder name cuts the path at that
-        ' folder.
-        filename = "" & GPIBscriptfile.Text.Substring(0, GPIBscriptfile.Text.IndexOf(".")) & "" & "_result.txt"
+        ' The result file takes the script path without its extension, so "C:\scripts\run.gpib"
+        ' becomes "C:\scripts\run_result.txt".
+        filename = "" & Path.ChangeExtension(GPIBscriptfile.Text, Nothing) & "" & "_result.txt"
 
         ' The writer is opened before the script is checked, so the result file is created even
         ' when the script is missing or rejected. It is closed at loop1.
@@ -396,9 +398,10 @@ Public Class UG01
 
         If Not File.Exists(GPIBscriptfile.Text) Then
             MsgBox("GPIB Script File Does Not Exist!", , "QUAVOVO ELECTRONICS CORP - UG01")
+            GoTo loop1
         Else
-            ' The extension match is exact and case-sensitive on the text after the last dot.
-            If GPIBscriptfile.Text.Substring(GPIBscriptfile.Text.LastIndexOf(".")) = ".gpib" Then
+            ' The extension match is exact and case-sensitive on the text after the file name's last dot.
+            If Path.GetExtension(GPIBscriptfile.Text) = ".gpib" Then
                 sr = New StreamReader(GPIBscriptfile.Text)
                 ' The seed value starts with ";" so the first pass is skipped as a comment, and
                 ' the loop begins by reading the first real line.
@@ -446,15 +449,17 @@ Public Class UG01
                 sr.Close()
             Else
                 MsgBox("This is not a GPIB Script File!", , "QUAVOVO ELECTRONICS CORP - UG01")
+                GoTo loop1
             End If
         End If
 
         MsgBox("GPIB Script run to end successfully!", , "QUAVOVO ELECTRONICS CORP - UG01")
-' The normal end and both abort paths meet here. synerrf is reset so the next run starts clean,
-' and the writer is flushed and closed on every path.
+' The normal end and the abort paths meet here. synerrf and resultf are reset so the next run
+' starts clean, and the writer is flushed and closed on every path.
 loop1:
         GPIBscriptfile.Text = Nothing
         synerrf = 0
+        resultf = 0
         sw.Flush()
         sw.Close()
     End Sub
@@ -472,7 +477,7 @@ loop1:
             addr = cmd1.Substring(1, cmd1.IndexOf("-") - 1)
             cmd = cmd1.Substring(cmd1.IndexOf("-") + 1)
 
-            If Len(addr) > 2 Then
+            If Len(addr) > 2 Or Not IsNumeric(addr) Then
 
                 MsgBox("GPIB address is wrong!", , "QUAVOVO ELECTRONICS CORP - UG01")
                 Exit Sub
@@ -760,7 +765,7 @@ loop1:
 
             filename = "Screencapture.gif"
             Dim GIFFILE As New SaveFileDialog()
-            If CSAddressNumber.Text <> Nothing Then
+            If IsNumeric(CSAddressNumber.Text) Then
                 adr = CInt(CSAddressNumber.Text)
             Else
                 MsgBox("Invalid GPIB Address!", , "QUAVOVO ELECTRONICS CORP - UG01")
@@ -778,6 +783,7 @@ loop1:
 
             Sleep(200)
             waitform.Show()
+            Application.DoEvents()
             result = Gwrite(adr, "*CLS")
 
             ' The screen image is stored on the instrument's own drive under a fixed name, which
@@ -813,6 +819,7 @@ loop1:
 
                     Sleep(700)
                     waitform.Show()
+                    Application.DoEvents()
                     result = Gfilesave(adr, 1, filename)
                     waitform.Close()
 
