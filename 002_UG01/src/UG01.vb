@@ -400,7 +400,8 @@ Public Class UG01
             MsgBox("GPIB Script File Does Not Exist!", , "QUAVOVO ELECTRONICS CORP - UG01")
             GoTo loop1
         Else
-            ' The extension match is exact and case-sensitive on the text after the file name's last dot.
+            ' The extension match is exact and case-sensitive on the text after the last dot of the
+            ' file name.
             If Path.GetExtension(GPIBscriptfile.Text) = ".gpib" Then
                 sr = New StreamReader(GPIBscriptfile.Text)
                 ' The seed value starts with ";" so the first pass is skipped as a comment, and
