@@ -108,9 +108,8 @@ Public Class UG01
     End Sub
     ' &&&&&&&&&&&&&&&&&&&&&&&  Write command  Proc. &&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&
     Private Sub guwrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles guwrite.Click
-        Dim i, a, b, c, d, j As Integer
+        Dim i, a, b, c, j As Integer
 
-        Dim tb As String = ""
         FWV()
         Dim queryf As Integer = 0
 
@@ -160,8 +159,7 @@ Public Class UG01
             End If
         End If
 
-        d = CInt(AddressNumber.Text)
-        address = d
+        address = CInt(AddressNumber.Text)
         txtDataToSend.CharacterCasing = CharacterCasing.Upper
 
         i = Len(txtDataToSend.Text)
@@ -265,7 +263,7 @@ Public Class UG01
 
     '&&&&&&&&&&&&&&&&&&&&&&&&  Initial equipment with specific address Proc.  &&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&
     Sub init()
-        Dim length, i, j, k, q As Integer
+        Dim length, i, j, k As Integer
         FWV()
 
 
@@ -316,8 +314,7 @@ Public Class UG01
             End If
         End If
 
-        q = CInt(txtAddressNumber.Text)
-        address = q
+        address = CInt(txtAddressNumber.Text)
 
         If Ginit(address) = 0 Then
 
@@ -362,7 +359,7 @@ Public Class UG01
 
         If (openGPIBfile.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
             Try
-                filename = openGPIBfile.FileName.ToString
+                filename = openGPIBfile.FileName
                 Dim fileinfo As New FileInfo(filename)
                 filedirectory = fileinfo.DirectoryName
                 GPIBscriptfile.Text = filename
@@ -389,7 +386,7 @@ Public Class UG01
 
         ' The result file takes the script path without its extension, so "C:\scripts\run.gpib"
         ' becomes "C:\scripts\run_result.txt".
-        filename = "" & Path.ChangeExtension(GPIBscriptfile.Text, Nothing) & "" & "_result.txt"
+        filename = Path.ChangeExtension(GPIBscriptfile.Text, Nothing) & "_result.txt"
 
         ' The writer is opened before the script is checked, so the result file is created even
         ' when the script is missing or rejected. It is closed at loop1.
@@ -671,7 +668,7 @@ loop1:
     End Sub
 
     Private Sub guread_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles guread.Click
-        Dim i, a, b, c, j As Integer
+        Dim i, a, b, c As Integer
         Dim p As String = ""
         FWV()
 
@@ -721,8 +718,7 @@ loop1:
         End If
 
 
-        j = CInt(AddressNumber.Text)
-        address = j
+        address = CInt(AddressNumber.Text)
 
         ' A reply of "-1" means no equipment answered.
         p = Gread(address)
@@ -754,9 +750,7 @@ loop1:
     Private Sub screencapture_Click(sender As Object, e As EventArgs) Handles screencapture.Click
         Dim n, result As Integer
         Dim filename As String
-        Dim filedirectory As String
         Dim adr As Integer
-        Dim p As String
 
         n = MsgBox("Capture Screen works on most of IEEE488.2 GPIB equipment," & vbCrLf & "but  does not work on IEEE488.1 - HPIB equipment" & vbCrLf & vbCrLf & vbCrLf & "Continue to capture screen image?", MsgBoxStyle.YesNo, "QUAVOVO ELECTRONICS CORP - UG01")
 
