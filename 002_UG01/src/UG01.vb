@@ -27,7 +27,7 @@ Public Class UG01
     ''' <summary>
     ''' Address list built by find, one entry per character of the GfindVB result.
     ''' </summary>
-    Dim t() As Integer
+    Dim foundAddresses() As Integer
 
     ' &&&&&&&&&&&&&&&&&&&&&&&  find Equipment &&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&
     Sub find()
@@ -37,13 +37,13 @@ Public Class UG01
         FWV()
         addr = GfindVB()
         i = Len(addr)
-        ReDim t(0 To i)
-        t(0) = 1
+        ReDim foundAddresses(0 To i)
+        foundAddresses(0) = 1
         For j = 1 To i
             ' Each character of the returned string is one address, its character code minus 48;
             ' for example "A" (65) gives 17. A result of -1 ends the list.
-            t(j) = Asc(addr.Chars(j - 1)) - 48
-            If t(j) = -1 Then
+            foundAddresses(j) = Asc(addr.Chars(j - 1)) - 48
+            If foundAddresses(j) = -1 Then
                 k = j
                 ' Setting j to i makes Next step past the upper bound, so the scan stops at the
                 ' first -1 and k keeps that position.
@@ -57,10 +57,11 @@ Public Class UG01
         For j = 1 To 14
             addrLabels(j).Text = vbNullString
         Next j
-        ' Only the first entry is tested for the -2 and -1 status values; t(0) is never read.
-        If t(1) = -2 Then
+        ' Only the first entry is tested for the -2 and -1 status values; foundAddresses(0) is
+        ' never read.
+        If foundAddresses(1) = -2 Then
             Application.ExitThread()
-        ElseIf t(1) = -1 Then
+        ElseIf foundAddresses(1) = -1 Then
 
             p = "No equipment with GPIB is attached."
         Else
@@ -68,8 +69,8 @@ Public Class UG01
             ' Entries run from 1 up to the one before the -1 marker. Only slots 1 to 14 exist in
             ' addrLabels, so the list must not exceed 14 addresses.
             For j = 1 To i - 1
-                addrLabels(j).Text = CStr(t(j))
-                buf = "Equipment with GPIB Address : " & CStr(t(j)) & "   is attached. " & vbCrLf
+                addrLabels(j).Text = CStr(foundAddresses(j))
+                buf = "Equipment with GPIB Address : " & CStr(foundAddresses(j)) & "   is attached. " & vbCrLf
                 p &= buf
 
             Next j
@@ -85,7 +86,7 @@ Public Class UG01
     ' &&&&&&&&&&&&&&&&&&&&&&  End of find equipment &&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&
 
     ' &&&&&&&&&&&&&&&&&&&&&&&  initial form load  &&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&&
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub UG01_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         portc = "No connection!"
         txtDataToSend.CharacterCasing = CharacterCasing.Upper
         txtDataToSend.Text = ""
@@ -389,13 +390,13 @@ Public Class UG01
         filename = Path.ChangeExtension(GPIBscriptfile.Text, Nothing) & "_result.txt"
 
         ' The writer is opened before the script is checked, so the result file is created even
-        ' when the script is missing or rejected. It is closed at loop1.
+        ' when the script is missing or rejected. It is closed at finish.
         sw = New StreamWriter(filename)
 
 
         If Not File.Exists(GPIBscriptfile.Text) Then
             MsgBox("GPIB Script File Does Not Exist!", , "QUAVOVO ELECTRONICS CORP - UG01")
-            GoTo loop1
+            GoTo finish
         Else
             ' The extension match is exact and case-sensitive on the text after the last dot of the
             ' file name.
@@ -418,7 +419,7 @@ Public Class UG01
                             ' line.
                             If synerrf = 1 Then
                                 sr.Close()
-                                GoTo loop1
+                                GoTo finish
                             End If
                             If resultf = 1 Then
                                 ' A query result of "-1" means no equipment answered; the script
@@ -434,7 +435,7 @@ Public Class UG01
                                 Else
                                     MsgBox("No equipment with GPIB is attached. ", , "QUAVOVO ELECTRONICS CORP - UG01")
                                     sr.Close()
-                                    GoTo loop1
+                                    GoTo finish
                                 End If
 
                             End If
@@ -447,14 +448,14 @@ Public Class UG01
                 sr.Close()
             Else
                 MsgBox("This is not a GPIB Script File!", , "QUAVOVO ELECTRONICS CORP - UG01")
-                GoTo loop1
+                GoTo finish
             End If
         End If
 
         MsgBox("GPIB Script run to end successfully!", , "QUAVOVO ELECTRONICS CORP - UG01")
 ' The normal end and the abort paths meet here. synerrf and resultf are reset so the next run
 ' starts clean, and the writer is flushed and closed on every path.
-loop1:
+finish:
         GPIBscriptfile.Text = Nothing
         synerrf = 0
         resultf = 0
