@@ -43,8 +43,7 @@ Public Class Form1
                     MsgBox("Measured result is: " & b$, vbOKOnly, "EXAMPLE INSTRUMENTS INC - USB devices")
                     'Switch to DC resistance measurement 
                     '===============================================================================
-                    A$ = "CONF:RESistance"
-                    ' VB names are case-insensitive, so A$ here is the same variable as a$.
+                    a$ = "CONF:RESistance"
                     lv_return = Gwrite(lv_address, a$)
                     If lv_return <> 0 Then
                         MsgBox("Error Found!" & vbCrLf, vbOKOnly, "EXAMPLE INSTRUMENTS INC - USB devices")
