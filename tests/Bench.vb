@@ -4,7 +4,7 @@ Imports System.Reflection
 
 ''' <summary>
 ''' A test's own bus folder for the adapter's stand-in (UG01_BUS), and a timer that answers the
-''' message boxes and file dialogs a job opens, keeping each message box's text.
+''' message boxes and file dialogs the program opens, keeping each message box's text.
 ''' </summary>
 Public Class Bench
     Implements IDisposable
@@ -67,7 +67,7 @@ Public Class Bench
 
     Public Sub Dispose() Implements IDisposable.Dispose
         answerer.Dispose()
-        ' Takes up the quit message that a job ending the program leaves, so that it cannot end
+        ' Takes up the quit message that a test ending the program leaves, so that it cannot end
         ' the next test's message box.
         Application.DoEvents()
         Directory.Delete(Bus, True)
