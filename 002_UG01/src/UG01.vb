@@ -54,6 +54,7 @@ Public Class UG01
         i = k
 
         FWV()
+        ' Clears the text set in the designer or by the last find, so only found addresses show.
         For j = 1 To 14
             addrLabels(j).Text = vbNullString
         Next j
@@ -93,12 +94,8 @@ Public Class UG01
         address = 0
         gufind.Enabled = True
        
-        ' Labelinit must run before the loop and find, because both index addrLabels.
+        ' Labelinit must run before find, because find indexes addrLabels.
         Labelinit()
-        For i = 1 To 14
-            ' Clears the text set in the designer, so only found addresses show.
-            addrLabels(i).Text = vbNullString
-        Next
         find()
 
     End Sub
